@@ -237,7 +237,7 @@ Public Class ClientService
 
         Try
             If sSitePath <> "" Then
-
+                UDPListenerThread.Start()
             End If
         Catch ex As Exception
             _logData.Log("Bind Error - " & ex.Message, MODULE_NAME, LOG_DETAIL)

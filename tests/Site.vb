@@ -1,0 +1,159 @@
+' Test harness: a site with its own folder, registry settings, database rows and a running
+' TALVITRA web service stand-in, and the ClientService started on it as the service host does.
+Imports System.Collections.Generic
+Imports System.Data.Odbc
+Imports System.Net
+Imports System.Net.Sockets
+Imports Microsoft.Win32
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class TestService
+    Inherits ClientService
+
+    Public Sub Start()
+        OnStart(New String() {})
+    End Sub
+
+    Public Sub StopService()
+        OnStop()
+    End Sub
+End Class
+
+Public Class Site
+    Implements IDisposable
+
+    Public Const ConnectionString As String = "Driver={MariaDB Unicode};Server=localhost;Database=fenmerel;User=fenmerel;Password=fenmerel;"
+    Public Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "fenmerel-site-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly ServerFolder As String = Path.Combine(Folder, "server")
+    Public ReadOnly LogFile As String = Path.Combine(Folder, "FenmeRelLog.txt")
+    Public ReadOnly Service As New TestService
+    Private ReadOnly m_sOldFolder As String = Directory.GetCurrentDirectory()
+    Private m_oServer As Process
+
+    Shared Sub New()
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Path.GetTempPath(), "fenmerel-tests-registry"))
+        Environment.SetEnvironmentVariable("PATH", Path.Combine(Root, "stubs", "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
+    End Sub
+
+    ' settings: name, value pairs that are added to (or replace) the site's registry values.
+    Public Sub New(ByVal ParamArray settings() As String)
+        Directory.CreateDirectory(ServerFolder)
+        Directory.SetCurrentDirectory(Folder)
+        Registry.LocalMachine.DeleteSubKeyTree("Software\Cypress", False)
+        Dim k As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\Cypress")
+        k.SetValue("SiteID", "12")
+        k.SetValue("FenmeRelLogFileName", LogFile)
+        k.SetValue("FenmeRelPollingInterval", "100")
+        k.SetValue("SMSServiceLogFileSize", "0")
+        k.SetValue("ConnectionString", ConnectionString)
+        For i As Integer = 0 To settings.Length - 1 Step 2
+            k.SetValue(settings(i), settings(i + 1))
+        Next
+        k.Close()
+    End Sub
+
+    ' Fills the site database from src/Database/ with a few rows of each table.
+    Public Sub LoadDatabase()
+        Using conn As New OdbcConnection(ConnectionString)
+            conn.Open()
+            Execute(conn, "DROP TABLE IF EXISTS NodeSettings, NodeStatus, NodeData, DiagnosticData, SMSRecipients")
+            For Each sStatement As String In File.ReadAllText(Path.Combine(Root, "src", "Database", "Schema.sql")).Split(";"c)
+                If sStatement.Contains("CREATE") Then Execute(conn, sStatement.Substring(sStatement.IndexOf("CREATE")))
+            Next
+            Execute(conn, "INSERT INTO NodeSettings VALUES (?, ?, ?)", 1, "Pump", "Threshold=5")
+            Execute(conn, "INSERT INTO NodeSettings VALUES (?, ?, ?)", 2, "Tank", "Level=3")
+            For Each sTable As String In {"NodeStatus", "NodeData", "DiagnosticData"}
+                Execute(conn, "INSERT INTO " & sTable & " VALUES (?, ?, ?)", 1, "2026-01-01 10:00:00", sTable & "-a")
+                Execute(conn, "INSERT INTO " & sTable & " VALUES (?, ?, ?)", 1, "2026-01-03 10:00:00", sTable & "-b")
+                Execute(conn, "INSERT INTO " & sTable & " VALUES (?, ?, ?)", 2, "2026-01-01 11:00:00", sTable & "-c")
+            Next
+            Execute(conn, "INSERT INTO SMSRecipients VALUES (?, ?)", "Ann", "+4412345")
+            Execute(conn, "INSERT INTO SMSRecipients VALUES (?, ?)", "Bob", "+4467890")
+        End Using
+    End Sub
+
+    Private Shared Sub Execute(ByVal conn As OdbcConnection, ByVal sSQL As String, ByVal ParamArray values() As Object)
+        Using cmd As New OdbcCommand(sSQL, conn)
+            For Each value As Object In values
+                cmd.Parameters.AddWithValue("?", value)
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ' Starts the web service stand-in on a free port of 127.0.0.1 and points the service at it.
+    Public Function StartServer() As String
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim nPort As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        Dim sUrl As String = "http://127.0.0.1:" & nPort & "/TALVITRAWebService/Service.asmx"
+        Dim sConfiguration As String = Path.GetFileName(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)))
+        Dim info As New ProcessStartInfo("mono", """" & Path.Combine(Root, "stubs", "TALVITRAWebService", "bin", sConfiguration, "net48", "TALVITRAWebService.exe") & """ " & sUrl)
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        info.WorkingDirectory = ServerFolder
+        m_oServer = Process.Start(info)
+        m_oServer.BeginOutputReadLine()
+        WaitFor(Function() CanConnect(nPort), "the web service stand-in to listen")
+        FenmeRel.My.MySettings.Default("FenmeRel_TALVITRAWebService_Service") = sUrl
+        Return sUrl
+    End Function
+
+    Private Shared Function CanConnect(ByVal nPort As Integer) As Boolean
+        Try
+            Using client As New TcpClient("127.0.0.1", nPort)
+                Return True
+            End Using
+        Catch ex As SocketException
+            Return False
+        End Try
+    End Function
+
+    ' The database, the stand-in and the service, started as on a site; waits for the first report.
+    Public Sub StartAll()
+        LoadDatabase()
+        StartServer()
+        Service.Start()
+        WaitFor(Function() Received().Contains("SetSiteSettings"), "the first report")
+    End Sub
+
+    Public Sub Queue(ByVal ParamArray commands() As String)
+        File.AppendAllLines(Path.Combine(ServerFolder, "commands.txt"), commands)
+    End Sub
+
+    Public Function OpenCommands() As String
+        Return ReadIfThere(Path.Combine(ServerFolder, "commands.txt"))
+    End Function
+
+    Public Function Received() As String
+        Return ReadIfThere(Path.Combine(ServerFolder, "received.txt"))
+    End Function
+
+    Public Function Log() As String
+        Return ReadIfThere(LogFile)
+    End Function
+
+    Private Shared Function ReadIfThere(ByVal sPath As String) As String
+        If Not File.Exists(sPath) Then Return ""
+        Using stream As New FileStream(sPath, FileMode.Open, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete)
+            Return New StreamReader(stream).ReadToEnd()
+        End Using
+    End Function
+
+    Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal sWhat As String)
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(30)
+        While Not condition()
+            If DateTime.Now > deadline Then Throw New TimeoutException("Timed out waiting for " & sWhat)
+            Threading.Thread.Sleep(100)
+        End While
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Service.StopService()
+        If m_oServer IsNot Nothing Then m_oServer.Kill()
+        Directory.SetCurrentDirectory(m_sOldFolder)
+    End Sub
+End Class

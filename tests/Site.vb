@@ -41,8 +41,10 @@ Public Class Site
     Public Sub New(ByVal ParamArray settings() As String)
         Directory.CreateDirectory(ServerFolder)
         Directory.SetCurrentDirectory(Folder)
-        Registry.LocalMachine.DeleteSubKeyTree("Software\Cypress", False)
         Dim k As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\Cypress")
+        For Each sName As String In k.GetValueNames()
+            k.DeleteValue(sName)
+        Next
         k.SetValue("SiteID", "12")
         k.SetValue("FenmeRelLogFileName", LogFile)
         k.SetValue("FenmeRelPollingInterval", "100")

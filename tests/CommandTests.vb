@@ -1,4 +1,5 @@
 Imports System.Threading
+Imports Microsoft.Win32
 Imports FenmeRel.TALVITRAWebService
 
 ' The first report and each remote command, run through the service's own polling loop
@@ -18,6 +19,20 @@ Public Class CommandTests
             Dim sReceived As String = site.Received()
             Assert.Contains("SetNodeSettings 12  1,Pump,Threshold=5;2,Tank,Level=3;" & vbLf, sReceived)
             Assert.Matches("SetSiteSettings 12  .*SiteID=12;", sReceived)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FirstReportGoesThroughTheProxy()
+        Using site As New Site()
+            site.LoadDatabase()
+            Dim proxy As New RelayProxy(New Uri(site.StartServer()).Port)
+            Registry.LocalMachine.OpenSubKey("Software\Cypress", True).SetValue("ProxyString", proxy.Url)
+            FenmeRel.My.MySettings.Default("FenmeRel_TALVITRAWebService_Service") = "http://talvitra.test/TALVITRAWebService/Service.asmx"
+            site.Service.Start()
+            Site.WaitFor(Function() site.Received().Contains("SetSiteSettings"), "the first report")
+            Assert.Contains("SetNodeSettings 12  1,Pump", site.Received())
+            Assert.All(proxy.RequestLines, Sub(line) Assert.Equal("POST http://talvitra.test/TALVITRAWebService/Service.asmx HTTP/1.1", line))
         End Using
     End Sub
 

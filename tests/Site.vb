@@ -159,3 +159,59 @@ Public Class Site
         Directory.SetCurrentDirectory(m_sOldFolder)
     End Sub
 End Class
+
+' A plain HTTP proxy for the tests on 127.0.0.1: records each request line and passes the
+' request on to the web service stand-in, one connection a request.
+Public Class RelayProxy
+    Public ReadOnly RequestLines As New Collections.Concurrent.ConcurrentQueue(Of String)
+    Private ReadOnly m_oListener As New TcpListener(IPAddress.Loopback, 0)
+    Private ReadOnly m_nTargetPort As Integer
+
+    Public Sub New(ByVal nTargetPort As Integer)
+        m_nTargetPort = nTargetPort
+        m_oListener.Start()
+        Dim relayThread As New Threading.Thread(AddressOf Relay)
+        relayThread.IsBackground = True
+        relayThread.Start()
+    End Sub
+
+    Public ReadOnly Property Url As String
+        Get
+            Return "http://127.0.0.1:" & CType(m_oListener.LocalEndpoint, IPEndPoint).Port
+        End Get
+    End Property
+
+    Private Sub Relay()
+        Do
+            Using client As TcpClient = m_oListener.AcceptTcpClient(), target As New TcpClient("127.0.0.1", m_nTargetPort)
+                Dim stream As NetworkStream = client.GetStream()
+                Dim head As New Text.StringBuilder()
+                While Not head.ToString().EndsWith(vbCrLf & vbCrLf)
+                    head.Append(ChrW(stream.ReadByte()))
+                End While
+                Dim lines() As String = head.ToString().Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+                RequestLines.Enqueue(lines(0))
+                Dim forward As New Text.StringBuilder(lines(0).Split(" "c)(0) & " " & New Uri(lines(0).Split(" "c)(1)).PathAndQuery & " HTTP/1.1" & vbCrLf)
+                Dim nLength As Integer = 0
+                For Each sHeader As String In lines.Skip(1)
+                    Dim sName As String = sHeader.Split(":"c)(0).ToLowerInvariant()
+                    If sName = "content-length" Then nLength = CInt(sHeader.Split(":"c)(1))
+                    If sName = "expect" Then stream.Write(Text.Encoding.ASCII.GetBytes("HTTP/1.1 100 Continue" & vbCrLf & vbCrLf), 0, 25)
+                    If {"host", "connection", "proxy-connection", "expect"}.Contains(sName) Then Continue For
+                    forward.Append(sHeader & vbCrLf)
+                Next
+                forward.Append("Host: 127.0.0.1:" & m_nTargetPort & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                Dim body(nLength - 1) As Byte
+                Dim nRead As Integer = 0
+                While nRead < nLength
+                    nRead += stream.Read(body, nRead, nLength - nRead)
+                End While
+                Dim targetStream As NetworkStream = target.GetStream()
+                Dim headBytes() As Byte = Text.Encoding.ASCII.GetBytes(forward.ToString())
+                targetStream.Write(headBytes, 0, headBytes.Length)
+                targetStream.Write(body, 0, nLength)
+                targetStream.CopyTo(stream)
+            End Using
+        Loop
+    End Sub
+End Class

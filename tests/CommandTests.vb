@@ -1,5 +1,4 @@
 Imports System.Threading
-Imports Microsoft.Win32
 Imports FenmeRel.TALVITRAWebService
 
 ' The first report and each remote command, run through the service's own polling loop
@@ -27,7 +26,7 @@ Public Class CommandTests
         Using site As New Site()
             site.LoadDatabase()
             Dim proxy As New RelayProxy(New Uri(site.StartServer()).Port)
-            Registry.LocalMachine.OpenSubKey("Software\Cypress", True).SetValue("ProxyString", proxy.Url)
+            Site.SetSettings("ProxyString", proxy.Url)
             FenmeRel.My.MySettings.Default("FenmeRel_TALVITRAWebService_Service") = "http://talvitra.test/TALVITRAWebService/Service.asmx"
             site.Service.Start()
             Site.WaitFor(Function() site.Received().Contains("SetSiteSettings"), "the first report")

@@ -37,21 +37,25 @@ Public Class Site
         Environment.SetEnvironmentVariable("PATH", Path.Combine(Root, "stubs", "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
     End Sub
 
-    ' settings: name, value pairs that are added to (or replace) the site's registry values.
-    Public Sub New(ByVal ParamArray settings() As String)
+    ' values: name, value pairs that are added to (or replace) the site's registry values.
+    Public Sub New(ByVal ParamArray values() As String)
         Directory.CreateDirectory(ServerFolder)
         Directory.SetCurrentDirectory(Folder)
         Dim k As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\Cypress")
         For Each sName As String In k.GetValueNames()
             k.DeleteValue(sName)
         Next
-        k.SetValue("SiteID", "12")
-        k.SetValue("FenmeRelLogFileName", LogFile)
-        k.SetValue("FenmeRelPollingInterval", "100")
-        k.SetValue("SMSServiceLogFileSize", "0")
-        k.SetValue("ConnectionString", ConnectionString)
-        For i As Integer = 0 To settings.Length - 1 Step 2
-            k.SetValue(settings(i), settings(i + 1))
+        k.Close()
+        SetSettings("SiteID", "12", "FenmeRelLogFileName", LogFile, "FenmeRelPollingInterval", "100",
+                    "SMSServiceLogFileSize", "0", "ConnectionString", ConnectionString)
+        SetSettings(values)
+    End Sub
+
+    ' Sets name, value pairs in the site's registry key.
+    Public Shared Sub SetSettings(ByVal ParamArray values() As String)
+        Dim k As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\Cypress")
+        For i As Integer = 0 To values.Length - 1 Step 2
+            k.SetValue(values(i), values(i + 1))
         Next
         k.Close()
     End Sub
@@ -153,8 +157,19 @@ Public Class Site
         End While
     End Sub
 
+    ' Under Mono an abort that lands inside a web call can be swallowed by it: stop until the
+    ' polling thread has ended, so that no test leaves it running. One that lands while the
+    ' registry file is open leaves that file locked until its stream is finalized.
     Public Sub Dispose() Implements IDisposable.Dispose
-        Service.StopService()
+        Dim pollingThread As Threading.Thread = CType(GetType(ClientService).GetField("m_oPollingThread",
+            Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Service), Threading.Thread)
+        If (pollingThread.ThreadState And Threading.ThreadState.Unstarted) = 0 Then
+            Do
+                Service.StopService()
+            Loop Until pollingThread.Join(1000)
+        End If
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If m_oServer IsNot Nothing Then m_oServer.Kill()
         Directory.SetCurrentDirectory(m_sOldFolder)
     End Sub

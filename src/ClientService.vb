@@ -140,6 +140,7 @@ Public Class ClientService
         Catch ex As Exception
 
             _logData.WriteToEventLog(ex.Message, Diagnostics.EventLogEntryType.Error)
+            Throw
 
         End Try
     End Sub

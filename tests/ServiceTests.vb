@@ -17,6 +17,9 @@ Public Class ServiceTests
             Assert.Contains("SiteID = 12", sLog)
             Assert.Contains("End CleanDisk()", sLog)
         End Using
+        Using site As New Site("InternetEnabled", "yes")
+            Assert.Throws(Of InvalidCastException)(Sub() site.Service.Start())
+        End Using
     End Sub
 
     <Fact>

@@ -247,13 +247,14 @@ Public Class ClientService
         Do
             Try
                 If sSitePath <> "" Then
-                    Dim s As Socket = New Socket(System.Net.Sockets.AddressFamily.InterNetwork, _
+                    Using s As Socket = New Socket(System.Net.Sockets.AddressFamily.InterNetwork, _
                     SocketType.Raw, ProtocolType.Udp)
-                    Dim portno As Integer = 9001
-                    Dim ip As IPAddress = Parse(sSitePath)
-                    Dim ipep As New IPEndPoint(ip, portno)
-                    s.Bind(ipep)
-                    _logData.Log("Bind to IPAddress=" & sSitePath & ";Port=" & CStr(portno) & "; Successul.", MODULE_NAME, LOG_DETAIL)
+                        Dim portno As Integer = 9001
+                        Dim ip As IPAddress = Parse(sSitePath)
+                        Dim ipep As New IPEndPoint(ip, portno)
+                        s.Bind(ipep)
+                        _logData.Log("Bind to IPAddress=" & sSitePath & ";Port=" & CStr(portno) & "; Successul.", MODULE_NAME, LOG_DETAIL)
+                    End Using
                 End If
 
                 BBWatchDog()

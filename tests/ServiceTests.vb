@@ -38,8 +38,11 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub KeepAliveDatagramIsLogged()
-        Using site As New Site("IPAddress", "127.0.0.1"), client As New UdpClient()
+        Using site As New Site("IPAddress", "127.0.0.1", "InternetEnabled", "0"), client As New UdpClient()
             site.Service.Start()
+            ' Each pass of the first loop checks the bind with a raw socket of its own and closes it.
+            Site.WaitFor(Function() site.Log().Split(New String() {"Bind to IPAddress"}, StringSplitOptions.None).Length > 5, "five passes")
+            Assert.InRange(File.ReadAllLines("/proc/net/raw").Length - 1, 1, 2)
             Dim data() As Byte = Encoding.ASCII.GetBytes("fenmerel-keepalive")
             Site.WaitFor(Function()
                              client.Send(data, data.Length, "127.0.0.1", 9001)

@@ -238,6 +238,7 @@ Public Class ClientService
 
         Try
             If sSitePath <> "" Then
+                UDPListenerThread.IsBackground = True
                 UDPListenerThread.Start()
             End If
         Catch ex As Exception

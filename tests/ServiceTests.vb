@@ -34,6 +34,17 @@ Public Class ServiceTests
             Threading.Thread.Sleep(500)
             Assert.Equal(nLength, site.Log().Length)
         End Using
+        ' Under the service host, with the keep-alive listener still waiting for a datagram.
+        Using site As New Site("IPAddress", "127.0.0.1", "InternetEnabled", "0")
+            Dim info As New ProcessStartInfo("mono-service", "--no-daemon -l:" & Path.Combine(site.Folder, "fenmerel.lock") & " -d:" & site.Folder & " " &
+                                             Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FenmeRel.exe"))
+            info.UseShellExecute = False
+            Dim host As Process = Process.Start(info)
+            Site.WaitFor(Function() site.Log().Contains("Bind to IPAddress"), "the service host's first pass")
+            Process.Start("kill", CStr(host.Id)).WaitForExit()
+            Assert.True(host.WaitForExit(10000))
+            Assert.Contains("OnStop()", site.Log())
+        End Using
     End Sub
 
     <Fact>

@@ -220,7 +220,7 @@ Public Class ClientService
     Private Sub PollProcess()
 
         _logData.Log("PollProcess()", MODULE_NAME, LOG_DETAIL)
-        Dim sSitePath As String
+        Dim sIPAddress As String
         Try
             m_ProcessorCounter = New PerformanceCounter("Processor", "% Processor Time", "_Total")
             m_ramCounter = New PerformanceCounter("Memory", "Available MBytes")
@@ -229,15 +229,15 @@ Public Class ClientService
         End Try
 
         Dim k As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Cypress", False)
-        ' Read the SitePath value.
-        sSitePath = CStr(k.GetValue("IPAddress"))
+        ' Read the IPAddress value.
+        sIPAddress = CStr(k.GetValue("IPAddress"))
 
         k.Close()
 
         Dim received As Byte() = New Byte(1024) {}
 
         Try
-            If sSitePath <> "" Then
+            If sIPAddress <> "" Then
                 UDPListenerThread.IsBackground = True
                 UDPListenerThread.Start()
             End If
@@ -247,14 +247,14 @@ Public Class ClientService
 
         Do
             Try
-                If sSitePath <> "" Then
+                If sIPAddress <> "" Then
                     Using s As Socket = New Socket(System.Net.Sockets.AddressFamily.InterNetwork, _
                     SocketType.Raw, ProtocolType.Udp)
                         Dim portno As Integer = 9001
-                        Dim ip As IPAddress = Parse(sSitePath)
+                        Dim ip As IPAddress = Parse(sIPAddress)
                         Dim ipep As New IPEndPoint(ip, portno)
                         s.Bind(ipep)
-                        _logData.Log("Bind to IPAddress=" & sSitePath & ";Port=" & CStr(portno) & "; Successul.", MODULE_NAME, LOG_DETAIL)
+                        _logData.Log("Bind to IPAddress=" & sIPAddress & ";Port=" & CStr(portno) & "; Successul.", MODULE_NAME, LOG_DETAIL)
                     End Using
                 End If
 
@@ -369,9 +369,9 @@ Public Class ClientService
                     Dim strParam() As String
                     Dim strNodeSetting As String
                     Dim strSiteSetting As String
-                    Dim strSMSTargetTime() As String
+                    Dim strFolderAndDays() As String
                     Dim nCode As Integer
-                    Dim strSMSTarget() As String
+                    Dim strDiagnosticParam() As String
 
                     If arrCMDandParam.Length > 1 Then
                         If arrCMDandParam(1) = "" Then
@@ -423,8 +423,8 @@ Public Class ClientService
 
                                 Case "DL"
                                     _logData.Log("DL CMDandParam(2)=" & arrCMDandParam(2), MODULE_NAME, LOG_DETAIL)
-                                    strSMSTargetTime = arrCMDandParam(2).Split(",")
-                                    DeleteLogFiles(strSMSTargetTime(0), strSMSTargetTime(1))
+                                    strFolderAndDays = arrCMDandParam(2).Split(",")
+                                    DeleteLogFiles(strFolderAndDays(0), strFolderAndDays(1))
                                     talvitraWebService.UpdateCommand(CInt(SiteID), arrCommands(j))
 
                                 Case "RP"
@@ -472,15 +472,15 @@ Public Class ClientService
 
                                 Case "SD"
                                     _logData.Log("SD CMDandParam(2)=" & arrCMDandParam(2), MODULE_NAME, LOG_DETAIL)
-                                    strSMSTarget = arrCMDandParam(2).Split(",")
+                                    strDiagnosticParam = arrCMDandParam(2).Split(",")
 
-                                    nCode = GetServerDiagnosticData(CInt(SiteID), arrCommands(j), strSMSTarget(0), strSMSTarget(1), strSMSTarget(2))
+                                    nCode = GetServerDiagnosticData(CInt(SiteID), arrCommands(j), strDiagnosticParam(0), strDiagnosticParam(1), strDiagnosticParam(2))
 
                                 Case "SD1"
                                     _logData.Log("TT CMDandParam(2)=" & arrCMDandParam(2), MODULE_NAME, LOG_DETAIL)
-                                    strSMSTarget = arrCMDandParam(2).Split(",")
+                                    strDiagnosticParam = arrCMDandParam(2).Split(",")
 
-                                    nCode = GetServerDiagnosticData(CInt(SiteID), arrCommands(j), strSMSTarget(0), strSMSTarget(1), strSMSTarget(2))
+                                    nCode = GetServerDiagnosticData(CInt(SiteID), arrCommands(j), strDiagnosticParam(0), strDiagnosticParam(1), strDiagnosticParam(2))
 
                                 Case Else
                                     _logData.Log("cmd can't be processed by this site just close it", MODULE_NAME, LOG_DETAIL)
@@ -635,25 +635,25 @@ Public Class ClientService
     Private UDPListenerThread As New Threading.Thread(UDPListenerThreadDelegation)
 
     Public Sub S_UDPListener()
-        Dim sSitePath As String
+        Dim sIPAddress As String
         Dim portno As Integer
 
         Dim k As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Cypress", False)
-        ' Read the SitePath value.
-        sSitePath = CStr(k.GetValue("IPAddress"))
+        ' Read the IPAddress value.
+        sIPAddress = CStr(k.GetValue("IPAddress"))
 
         k.Close()
 
         Dim listener As Socket = New Socket(System.Net.Sockets.AddressFamily.InterNetwork, _
                SocketType.Raw, ProtocolType.Udp)
         portno = 9001
-        Dim ip As IPAddress = Parse(sSitePath)
+        Dim ip As IPAddress = Parse(sIPAddress)
 
 
         Try
 
 
-            If sSitePath <> "" Then
+            If sIPAddress <> "" Then
                 Dim ipep As New IPEndPoint(ip, portno)
                 Dim buff As Byte() = New Byte(1024) {}
 

@@ -199,7 +199,7 @@ Public Class ClientService
                 Exit Sub
             End If
 
-            Dim m As Object = CInt(m_ramCounter.NextValue())
+            Dim m As Integer = CInt(m_ramCounter.NextValue())
             If (m < 200) Then
                 _logData.Log("Memory available is too low. MemAvailable= " & m & "MB. Call IISReset.", MODULE_NAME, LOG_DETAIL)
                 Dim sCommand As String = "cmd /c ""IISRESET /RESTART /REBOOTONERROR /TIMEOUT:100"
@@ -233,8 +233,6 @@ Public Class ClientService
         sIPAddress = CStr(k.GetValue("IPAddress"))
 
         k.Close()
-
-        Dim received As Byte() = New Byte(1024) {}
 
         Try
             If sIPAddress <> "" Then
@@ -339,13 +337,6 @@ Public Class ClientService
             talvitraWebService.Proxy = ProxyObject
         End If
 
-        Dim count As Integer = 0
-        Dim I As Integer = 0
-
-        Dim sFileName As String = ""
-
-        Static counter As Integer = 0
-
         If My.Computer.Network.IsAvailable Then
             _logData.Log("Network connection is OK", MODULE_NAME, LOG_DETAIL)
         Else
@@ -367,10 +358,8 @@ Public Class ClientService
                     Dim arrCMDandParam() As String = arrCommands(j).Split("?")
                     Dim strCMD As String
                     Dim strParam() As String
-                    Dim strNodeSetting As String
                     Dim strSiteSetting As String
                     Dim strFolderAndDays() As String
-                    Dim nCode As Integer
                     Dim strDiagnosticParam() As String
 
                     If arrCMDandParam.Length > 1 Then
@@ -388,7 +377,7 @@ Public Class ClientService
 
                                     strParam = arrCMDandParam(2).Split(",")
 
-                                    nCode = GetNodeStatus(CInt(SiteID), arrCommands(j), strParam(0), strParam(1), strParam(2))
+                                    GetNodeStatus(CInt(SiteID), arrCommands(j), strParam(0), strParam(1), strParam(2))
 
                                 Case "NS1"
                                     _logData.Log("NS CMDandParam(2)=" & arrCMDandParam(2), MODULE_NAME, LOG_DETAIL)
@@ -399,7 +388,7 @@ Public Class ClientService
 
                                     strParam = arrCMDandParam(2).Split(",")
 
-                                    nCode = GetNodeStatus(CInt(SiteID), arrCommands(j), strParam(0), strParam(1), strParam(2))
+                                    GetNodeStatus(CInt(SiteID), arrCommands(j), strParam(0), strParam(1), strParam(2))
 
                                 Case "UR"
                                     _logData.Log("UR CMDandParam(2)=" & arrCMDandParam(2), MODULE_NAME, LOG_DETAIL)
@@ -408,7 +397,7 @@ Public Class ClientService
 
                                 Case "CF"
                                     _logData.Log("CF CMDandParam(2)=" & arrCMDandParam(2), MODULE_NAME, LOG_DETAIL)
-                                    strNodeSetting = GetNodeSetting(CInt(SiteID), arrCommands(j), arrCMDandParam(2))
+                                    GetNodeSetting(CInt(SiteID), arrCommands(j), arrCMDandParam(2))
 
                                 Case "SR"
                                     _logData.Log("SR CMDandParam(2)=" & arrCMDandParam(2), MODULE_NAME, LOG_DETAIL)
@@ -441,7 +430,7 @@ Public Class ClientService
 
                                     strParam = arrCMDandParam(2).Split(",")
 
-                                    nCode = GetNodeData(CInt(SiteID), arrCommands(j), CInt(strParam(0)), strParam(1), strParam(2))
+                                    GetNodeData(CInt(SiteID), arrCommands(j), CInt(strParam(0)), strParam(1), strParam(2))
 
                                 Case "TT1"
                                     _logData.Log("TT CMDandParam(2)=" & arrCMDandParam(2), MODULE_NAME, LOG_DETAIL)
@@ -452,7 +441,7 @@ Public Class ClientService
 
                                     strParam = arrCMDandParam(2).Split(",")
 
-                                    nCode = GetNodeData(CInt(SiteID), arrCommands(j), CInt(strParam(0)), strParam(1), strParam(2))
+                                    GetNodeData(CInt(SiteID), arrCommands(j), CInt(strParam(0)), strParam(1), strParam(2))
 
                                 Case "TS"
                                     _logData.Log("TS", MODULE_NAME, LOG_DETAIL)
@@ -474,13 +463,13 @@ Public Class ClientService
                                     _logData.Log("SD CMDandParam(2)=" & arrCMDandParam(2), MODULE_NAME, LOG_DETAIL)
                                     strDiagnosticParam = arrCMDandParam(2).Split(",")
 
-                                    nCode = GetServerDiagnosticData(CInt(SiteID), arrCommands(j), strDiagnosticParam(0), strDiagnosticParam(1), strDiagnosticParam(2))
+                                    GetServerDiagnosticData(CInt(SiteID), arrCommands(j), strDiagnosticParam(0), strDiagnosticParam(1), strDiagnosticParam(2))
 
                                 Case "SD1"
                                     _logData.Log("TT CMDandParam(2)=" & arrCMDandParam(2), MODULE_NAME, LOG_DETAIL)
                                     strDiagnosticParam = arrCMDandParam(2).Split(",")
 
-                                    nCode = GetServerDiagnosticData(CInt(SiteID), arrCommands(j), strDiagnosticParam(0), strDiagnosticParam(1), strDiagnosticParam(2))
+                                    GetServerDiagnosticData(CInt(SiteID), arrCommands(j), strDiagnosticParam(0), strDiagnosticParam(1), strDiagnosticParam(2))
 
                                 Case Else
                                     _logData.Log("cmd can't be processed by this site just close it", MODULE_NAME, LOG_DETAIL)
@@ -519,8 +508,6 @@ Public Class ClientService
         _logData.Log("Start CleanDisk()", MODULE_NAME, LOG_DETAIL)
 
         Try
-            Dim dInfo As System.IO.DirectoryInfo = My.Computer.FileSystem.GetDirectoryInfo("C:\Inetpub\wwwroot\log")
-
             'delete files>90 days
 
             DeleteAllFiles("C:\Inetpub\wwwroot\log", "*.txt", 90)
@@ -665,7 +652,6 @@ Public Class ClientService
 
             End If
         Catch ex As Exception
-            Dim sb As New StringBuilder()
             _logData.Log("S_UDPListener error - " & ex.Message, MODULE_NAME, LOG_DETAIL)
         End Try
     End Sub

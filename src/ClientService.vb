@@ -159,7 +159,7 @@ Public Class ClientService
                 sb.Append(threadEx.InnerException.ToString & ";")
             End If
             If threadEx.StackTrace IsNot Nothing Then
-                sb.Append(threadEx.StackTrace.ToString())
+                sb.Append(threadEx.StackTrace)
             End If
             _logData.Log(sb.ToString, MODULE_NAME, LOG_DETAIL)
             _logData.WriteToEventLog(threadEx.Message, Diagnostics.EventLogEntryType.Error)
@@ -295,7 +295,7 @@ Public Class ClientService
                     sb.Append(ex.InnerException.ToString & ";")
                 End If
                 If ex.StackTrace IsNot Nothing Then
-                    sb.Append(ex.StackTrace.ToString())
+                    sb.Append(ex.StackTrace)
                 End If
                 _logData.Log(sb.ToString, MODULE_NAME, LOG_DETAIL)
                 System.Threading.Thread.Sleep(POLL_TIME)
@@ -316,7 +316,7 @@ Public Class ClientService
                     sb.Append(ex.InnerException.ToString & ";")
                 End If
                 If ex.StackTrace IsNot Nothing Then
-                    sb.Append(ex.StackTrace.ToString())
+                    sb.Append(ex.StackTrace)
                 End If
                 _logData.Log(sb.ToString, MODULE_NAME, LOG_DETAIL)
                 _logData.WriteToEventLog(ex.Message, Diagnostics.EventLogEntryType.Error)
